@@ -99,18 +99,14 @@ SET_GANNEN:
         ' 最後に和暦を表示
         If ret = "令和" AndAlso jcalendar.GetYear(DateAndTime.Now) = 1 Then
             '令和（1 年目）
-            Dim wareki As String
             ' The registry text replaces the era year. For example, on 2019-05-01 with "元年" set,
             ' the format "令和元年M月d日" gives "令和元年5月1日".
-            wareki = "現在の和暦日付： " + DateAndTime.Now.ToString("令和" + value + "M月d日", cjp)
-            lbl_wareki.Text = wareki
+            lbl_wareki.Text = "現在の和暦日付： " + DateAndTime.Now.ToString("令和" + value + "M月d日", cjp)
         Else
             '平成の場合
-            Dim wareki As String
             ' With JapaneseCalendar on cjp, "gg" gives the era name and "y" the era year. For
             ' example, 2020-01-05 gives "令和2年01月05日".
-            wareki = "現在の和暦日付： " + DateAndTime.Now.ToString("ggy年MM月dd日", cjp)
-            lbl_wareki.Text = wareki
+            lbl_wareki.Text = "現在の和暦日付： " + DateAndTime.Now.ToString("ggy年MM月dd日", cjp)
         End If
     End Sub
 
