@@ -35,8 +35,6 @@ Public Class G_MAIN
         Dim gannen As RegistryKey                                                                                                                   '元号
         Dim nengo As RegistryKey                                                                                                                    '年号
         Dim value As String                                                                                                                         '戻り値は値が有るかどうかの判定
-        Dim Gengo As String                                                                                                                         '元号
-        Gengo = "InitialEraYear"
 
         Lbl_Nengo.Text = ""
         '˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙˙
@@ -80,7 +78,7 @@ SET_GANNEN:
             Exit Sub
         End If
         '値がない場合は例外ではなくNothingが返る：元年
-        value = gannen.GetValue(Gengo)
+        value = gannen.GetValue("InitialEraYear")
         Try
             gannen.Close()
             lbl_Gannen.Text = "元号の 1 年目は、 [" + value + "] が設定されています。"
