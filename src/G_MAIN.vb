@@ -112,13 +112,11 @@ SET_GANNEN:
     Private Sub PictureBox1_Click(ByVal sender As System.Object,
                                   ByVal e As System.EventArgs) Handles PictureBox1.Click
         System.Diagnostics.Process.Start("https://www.vendor-site.example")
-        Exit Sub
     End Sub
 
     Private Sub lbl_info2_Click(ByVal sender As System.Object,
                                 ByVal e As System.EventArgs) Handles lbl_info2.Click
         System.Diagnostics.Process.Start("https://www.era-tool.example/offer/index.html")
-        Exit Sub
     End Sub
 
 End Class
