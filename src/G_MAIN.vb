@@ -29,7 +29,7 @@ Public Class G_MAIN
 
         Dim ret As String = ""
         '新元号のチェック用（令和の開始日）
-        Dim NG As String = "2019 05 01"                                                                                                             '元号
+        Dim ReiwaStart As String = "2019 05 01"                                                                                                     '元号
 
         '表示値・元年
         Dim gannen As RegistryKey                                                                                                                   '元号
@@ -48,7 +48,7 @@ Public Class G_MAIN
         ' above.
         Try
             '値がない場合は例外ではなくNothingが返る
-            value = nengo.GetValue(NG)
+            value = nengo.GetValue(ReiwaStart)
             nengo.Close()
             If value Is Nothing Then                                                                                                                'レジストリに該当項目無し
                 Lbl_Nengo.Text = "新元号にまだ対応していません。"
